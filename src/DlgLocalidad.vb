@@ -43,6 +43,8 @@ Public Class DlgLocalidad
 
         ' Agregue cualquier inicialización después de la llamada a InitializeComponent().
         dgvLocalidad.AutoGenerateColumns = False
+        ' The data layer reads the shared session, as in frmGeografia.
+        ClsVariablesSesion.Instancia = ClsVarSes
     End Sub
 
     Public Sub New()

@@ -3,9 +3,9 @@ Imports modEstilos
 
 Public Class frmGeografia
     Dim cls As New ClsGeografia
-    Dim bgsPais As New BindingSource
-    Dim bgsProvincia As New BindingSource
-    Dim bgsLocalidad As New BindingSource
+    Dim bgsPais As New ClsBindingSource
+    Dim bgsProvincia As New ClsBindingSource
+    Dim bgsLocalidad As New ClsBindingSource
 
     Private flgpais As Boolean
     Private flgprov As Boolean
@@ -48,11 +48,12 @@ Public Class frmGeografia
     End Sub
 
     ''' <summary>
-    ''' CurrentRow is Nothing on an empty grid, hence the RowCount guard. The province list keeps
-    ''' the current province search text applied.
+    ''' CurrentRow is Nothing on an empty grid, and under Mono the grid raises SelectionChanged while
+    ''' its rows are being replaced, when the current row has no bound item yet; hence the guard on
+    ''' the bound item. The province list keeps the current province search text applied.
     ''' </summary>
     Private Sub dgvPais_SelectionChanged(sender As Object, e As EventArgs) Handles dgvPais.SelectionChanged
-        If dgvPais.RowCount > 0 Then
+        If dgvPais.CurrentRow?.DataBoundItem IsNot Nothing Then
             cls.Pais = dgvPais.CurrentRow.DataBoundItem
             pro = False
 
@@ -64,7 +65,7 @@ Public Class frmGeografia
     End Sub
 
     Private Sub dgvProvincia_SelectionChanged(sender As Object, e As EventArgs) Handles dgvProvincia.SelectionChanged
-        If dgvProvincia.RowCount > 0 Then
+        If dgvProvincia.CurrentRow?.DataBoundItem IsNot Nothing Then
             cls.provincia = dgvProvincia.CurrentRow.DataBoundItem
             bgsLocalidad.DataSource = (From L In cls.provincia.Localidades Where modFunciones.FuncUtiles.ContienePalabras(L.nombre, tbxbuscarlocalidad.Text)).ToList()
             dgvLocalidad.DataSource = bgsLocalidad
