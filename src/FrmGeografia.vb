@@ -343,8 +343,16 @@ Public Class frmGeografia
 
     End Sub
 
+    ''' <summary>
+    ''' The rows that the cancelled edit marked are unmarked, so that the next save stores only its
+    ''' own edit.
+    ''' </summary>
     Private Sub tsbtnCancelar_Click(sender As Object, e As EventArgs) Handles tsbtnCancelar.Click
         habilitar(False)
+        flgpais = False
+        cls.Pais.EstadoFila = Chr(0)
+        cls.provincia.EstadoFila = Chr(0)
+        cls.localidad.EstadoFila = Chr(0)
     End Sub
 
     ''' <summary>

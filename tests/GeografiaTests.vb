@@ -169,8 +169,14 @@ Public Class GeografiaTests
             Pulsar(F, "tsbtnCancelar")
             Assert.Equal("", Ctl(Of TextBox)(F, "tbxPais").Text)
             Assert.True(Ctl(Of DataGridView)(F, "dgvPais").Enabled)
-            Pulsar(F, "tsbtnGuardar")
             Assert.Equal(4L, Ejecutar("SELECT COUNT(*) FROM pais"))
+            ' The cancelled edit is not stored by the next save either.
+            Elegir(F, "dgvPais", 0)
+            Menu(F, "dgvPais", "AñadirProvinciaestadoAEstaPaisToolStripMenuItem")
+            Escribir(F, "tbxProvincia", "Valparaíso")
+            Pulsar(F, "tsbtnGuardar")
+            Assert.Equal("Argentina,Chile,Costa Rica,Puerto Rico", Ejecutar("SELECT GROUP_CONCAT(nombre ORDER BY id) FROM pais"))
+            Assert.Equal(1L, Ejecutar("SELECT pais_id FROM provincia WHERE nombre=?a", "Valparaíso"))
         End Using
     End Sub
 
