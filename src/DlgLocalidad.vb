@@ -24,6 +24,9 @@ Public Class DlgLocalidad
     End Sub
 
     Private Sub DlgLocalidad_Load(ByVal sender As System.Object, ByVal e As EventArgs) Handles MyBase.Load
+        ' Under Mono a ToolStripTextBox is as wide as its text, so the empty name box would have no
+        ' width to click into; the designer's width is kept as its minimum.
+        txtNombre.TextBox.MinimumSize = New Size(116, 0)
         With cbxProvincia
             .DisplayMember = "nombre"
             .ValueMember = "id"

@@ -34,6 +34,7 @@ Public Class ClienteTests
     <Fact>
     Public Sub D2_BuscaPorNombreEnLaProvincia()
         Using Dlg = Dialogo()
+            Assert.True(Ctl(Of ToolStrip)(Dlg, "ToolStrip1").Items("txtNombre").Width > 0)
             Buscar(Dlg, "plata", 1)
             Assert.Equal("La Plata,1900,Buenos Aires|Mar del Plata,7600,Buenos Aires", Filas(Dlg, "dgvLocalidad"))
             Buscar(Dlg, "plata", 2)
