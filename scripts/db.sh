@@ -7,7 +7,8 @@ set -euo pipefail
 cd "$(dirname "$0")/.."
 if ! mariadb-admin ping >/dev/null 2>&1; then
   mkdir -p /run/mysqld && chown mysql:mysql /run/mysqld
-  mysqld_safe --user=mysql --bind-address=127.0.0.1 --sql-mode=NO_ENGINE_SUBSTITUTION >/dev/null 2>&1 &
+  setsid mariadbd --user=mysql --bind-address=127.0.0.1 --sql-mode=NO_ENGINE_SUBSTITUTION \
+    >"${TMPDIR:-/tmp}/modgeografia-mariadb.log" 2>&1 &
   for _ in $(seq 60); do mariadb-admin ping >/dev/null 2>&1 && break; sleep 1; done
 fi
 mariadb -e "SET GLOBAL sql_mode='NO_ENGINE_SUBSTITUTION'"
