@@ -302,7 +302,7 @@ Public Class nuevocliente
         Dim transa As MySqlTransaction
         Using cmd As New MySqlCommand
 
-            If _Conexion Is Nothing Then
+            If _Conexion.State <> ConnectionState.Open Then
                 _Conexion.Open()
             End If
 
@@ -478,7 +478,7 @@ Public Class nuevocliente
 
         Using cmd As New MySqlCommand
 
-            If _Conexion Is Nothing Then
+            If _Conexion.State <> ConnectionState.Open Then
                 _Conexion.Open()
             End If
 
@@ -640,7 +640,7 @@ Public Class nuevocliente
         Dim transa As MySqlTransaction
         Using cmd As New MySqlCommand
 
-            If _Conexion Is Nothing Then
+            If _Conexion.State <> ConnectionState.Open Then
                 _Conexion.Open()
             End If
 
@@ -816,7 +816,7 @@ Public Class nuevocliente
         Dim transa As MySqlTransaction
         Using cmd As New MySqlCommand
 
-            If _Conexion Is Nothing Then
+            If _Conexion.State <> ConnectionState.Open Then
                 _Conexion.Open()
             End If
 

@@ -67,6 +67,8 @@ Public Class ClienteTests
         Dim Cliente As New nuevocliente With {.apellido = "Pérez"}
         Assert.Equal(1, Cliente.Insert(Con))
         Assert.Equal("1", Cliente.CodCliente)
+        ' Each write opens a closed connection.
+        Con.Close()
         Assert.Equal(2, New nuevocliente().Insert(Con))
         Assert.Equal(1L, Ejecutar("SELECT COUNT(*) FROM nuevocliente WHERE CodCliente=1 AND apellido=?a AND Cuit IS NULL AND FechaNac IS NULL", "Pérez"))
     End Sub
@@ -97,6 +99,7 @@ Public Class ClienteTests
         Ejecutar("INSERT INTO nuevocliente (apellido,dni) VALUES (?a,?b)", "Pérez", "123")
         Ejecutar("INSERT INTO nuevocliente (apellido) VALUES (?a)", "Gómez")
         Dim Cliente As New nuevocliente With {.CodCliente = "1", .apellido = "Pérez Díaz", .FechaNac = New Date(1980, 5, 17)}
+        Con.Close()
         Assert.True(Cliente.Update(Con))
         Assert.Equal("Pérez Díaz/1980-05-17/1", Ejecutar("SELECT CONCAT_WS('/',apellido,FechaNac,dni IS NULL) FROM nuevocliente WHERE CodCliente=1"))
         Assert.Equal("Gómez", Ejecutar("SELECT apellido FROM nuevocliente WHERE CodCliente=2"))
@@ -109,6 +112,7 @@ Public Class ClienteTests
         Assert.Equal(1, Cliente.InsertUpdate(Con))
         Assert.Equal("1", Cliente.CodCliente)
         Cliente.apellido = "Gómez"
+        Con.Close()
         Cliente.InsertUpdate(Con)
         Assert.Equal("1/Gómez", Ejecutar("SELECT GROUP_CONCAT(CONCAT_WS('/',CodCliente,apellido)) FROM nuevocliente"))
     End Sub
@@ -117,6 +121,7 @@ Public Class ClienteTests
     Public Sub C6_DeleteBorraEsaFila()
         Dim Con = Reiniciar().Conexion
         Ejecutar("INSERT INTO nuevocliente (apellido) VALUES (?a),(?b)", "Pérez", "Gómez")
+        Con.Close()
         Assert.True(New nuevocliente With {.CodCliente = "1"}.Delete(Con))
         Assert.Equal("2", Ejecutar("SELECT GROUP_CONCAT(CodCliente) FROM nuevocliente"))
     End Sub
