@@ -110,7 +110,8 @@ Public Class frmGeografia
 
     ''' <summary>
     ''' Every branch ends by marking the country "U", so Guardar only renames the country. The
-    ''' province and locality boxes are filled for context only.
+    ''' province and locality boxes are filled for context only. With no country listed, none is
+    ''' marked.
     ''' </summary>
     Private Sub ModificarToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ModificarToolStripMenuItem1.Click
         If dgvLocalidad.RowCount > 0 Then
@@ -144,12 +145,12 @@ Public Class frmGeografia
         tbxProvincia.Enabled = False
         tbxPais.Enabled = True
         tbxPais.Focus()
-        cls.Pais.EstadoFila = "U"c
+        If dgvPais.RowCount > 0 Then cls.Pais.EstadoFila = "U"c
     End Sub
 
     ''' <summary>
-    ''' Marks the province "U". Only tbxProvincia stays editable, and Guardar keeps the province
-    ''' under the selected country.
+    ''' Marks the province "U", unless none is listed. Only tbxProvincia stays editable, and Guardar
+    ''' keeps the province under the selected country.
     ''' </summary>
     Private Sub ModificarProvinciaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ModificarProvinciaToolStripMenuItem.Click
         If dgvLocalidad.RowCount > 0 Then
@@ -179,13 +180,13 @@ Public Class frmGeografia
         tbxProvincia.Enabled = True
         tbxPais.Enabled = False
         tbxProvincia.Focus()
-        cls.provincia.EstadoFila = "U"c
+        If dgvProvincia.RowCount > 0 Then cls.provincia.EstadoFila = "U"c
     End Sub
 
 
     ''' <summary>
-    ''' Marks the locality "U". The country and province boxes are locked and shown only for
-    ''' context.
+    ''' Marks the locality "U", unless none is listed. The country and province boxes are locked and
+    ''' shown only for context.
     ''' </summary>
     Private Sub ModificarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ModificarToolStripMenuItem.Click
         If dgvLocalidad.RowCount > 0 Then
@@ -208,7 +209,7 @@ Public Class frmGeografia
         tbxProvincia.Enabled = False
         tbxPais.Enabled = False
         tbxLocalidad.Focus()
-        cls.localidad.EstadoFila = "U"c
+        If dgvLocalidad.RowCount > 0 Then cls.localidad.EstadoFila = "U"c
     End Sub
 
     ''' <summary>
@@ -296,6 +297,8 @@ Public Class frmGeografia
             If flgprov = True Then
                 If tbxProvincia.Text.Length > 0 And tbxPais.Text.Length > 0 Then
 
+                    ' A new row, so the province last selected is not renamed in memory.
+                    cls.provincia = New provincia
                     cls.provincia.Pais = cls.Pais
                     cls.provincia.pais_id = cls.Pais.id
                     cls.provincia.nombre = tbxProvincia.Text

@@ -134,6 +134,12 @@ Public Class GeografiaTests
             Pulsar(F, "tsbtnGuardar")
             Assert.Equal("Córdoba Centro/1", Ejecutar("SELECT CONCAT_WS('/',nombre,pais_id) FROM provincia WHERE id=2"))
             Assert.Equal("Buenos Aires|Córdoba Centro", Filas(F, "dgvProvincia"))
+            ' With no province listed, the one left from another country is not renamed.
+            Elegir(F, "dgvPais", 2)
+            Menu(F, "dgvProvincia", "ModificarProvinciaToolStripMenuItem")
+            Escribir(F, "tbxProvincia", "San José")
+            Pulsar(F, "tsbtnGuardar")
+            Assert.Equal("Buenos Aires/1,Córdoba Centro/1,Santiago/2", Ejecutar("SELECT GROUP_CONCAT(CONCAT_WS('/',nombre,pais_id) ORDER BY id) FROM provincia"))
         End Using
     End Sub
 
@@ -148,6 +154,12 @@ Public Class GeografiaTests
             Pulsar(F, "tsbtnGuardar")
             Assert.Equal("Mar del Plata Centro/7601/1/1", Ejecutar("SELECT CONCAT_WS('/',nombre,cp,capital,provincia_id) FROM localidad WHERE id=2"))
             Assert.Equal("La Plata,1900,True|Mar del Plata Centro,7601,True", Filas(F, "dgvLocalidad"))
+            ' With no locality listed, the one modified before is not overwritten.
+            Elegir(F, "dgvPais", 1)
+            Menu(F, "dgvLocalidad", "ModificarToolStripMenuItem")
+            Escribir(F, "tbxLocalidad", "Ñuñoa")
+            Pulsar(F, "tsbtnGuardar")
+            Assert.Equal("Mar del Plata Centro/7601/1/1", Ejecutar("SELECT CONCAT_WS('/',nombre,cp,capital,provincia_id) FROM localidad WHERE id=2"))
         End Using
     End Sub
 
