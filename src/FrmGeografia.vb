@@ -201,6 +201,7 @@ Public Class frmGeografia
             tbxcp.Text = cls.localidad.cp
             chbxCapital.Checked = cls.localidad.capital
             flgprov = False
+            cls.localidad.EstadoFila = "U"c
 
         End If
 
@@ -209,7 +210,6 @@ Public Class frmGeografia
         tbxProvincia.Enabled = False
         tbxPais.Enabled = False
         tbxLocalidad.Focus()
-        If dgvLocalidad.RowCount > 0 Then cls.localidad.EstadoFila = "U"c
     End Sub
 
     ''' <summary>
