@@ -247,7 +247,7 @@ Public Class frmGeografia
     ''' This is a case-insensitive substring match, unlike the other search boxes, which go through
     ''' ContienePalabras.
     ''' </summary>
-    Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles tbxbuscarlocalidad.TextChanged
+    Private Sub tbxbuscarlocalidad_TextChanged(sender As Object, e As EventArgs) Handles tbxbuscarlocalidad.TextChanged
         bgsLocalidad.DataSource = (From l In cls.provincia.Localidades
                                    Where l.nombre.ToLower().Contains(tbxbuscarlocalidad.Text.ToLower())).ToList()
     End Sub
